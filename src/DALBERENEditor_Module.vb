@@ -371,6 +371,24 @@ Module DALBERENEditor_Module
         End Using
     End Sub
 
+    Public Sub SQLAdds()
+        Dim connectionString As String = MakeConnection(SCFSQLConnection.dbMu)
+        Using conn As New SqlConnection(connectionString)
+            Try
+                ' The skill tree's columns, one ALTER TABLE each.
+                Dim query1 As New SqlCommand("ALTER TABLE " & SCFSQLConnection.dbMu & ".dbo.Character ADD SCFMasterLevel INT NOT NULL DEFAULT 0", conn)
+                Dim query2 As New SqlCommand("ALTER TABLE " & SCFSQLConnection.dbMu & ".dbo.Character ADD SCFMasterPoints INT NOT NULL DEFAULT 0", conn)
+                conn.Open()
+                query1.ExecuteNonQuery()
+                query2.ExecuteNonQuery()
+                conn.Close()
+                MsgBox("Skill Tree Fields Added", , "DALBEREN Mu Character Editor")
+            Catch ex As Exception
+                MsgBox("Error: " & ex.Message)
+            End Try
+        End Using
+    End Sub
+
     Public Sub GetAccountInfo(ByVal AccountID As String)
         Dim connectionString As String = MakeConnection(SCFSQLConnection.dbMe)
         Using conn As New SqlConnection(connectionString)

@@ -1,0 +1,16 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Block
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        Me.ClientSize = New Size(284, 161)
+        Me.FormBorderStyle = FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.Name = "Block"
+        Me.StartPosition = FormStartPosition.CenterParent
+        Me.Text = "Block"
+        Me.ResumeLayout(False)
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class EditChr
+
+End Class

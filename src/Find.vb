@@ -1,0 +1,3 @@
+Public Class Find
+
+End Class

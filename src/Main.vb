@@ -1,0 +1,3 @@
+Public Class Main
+
+End Class

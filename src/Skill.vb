@@ -1,0 +1,3 @@
+Public Class Skill
+
+End Class
