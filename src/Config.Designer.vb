@@ -19,7 +19,7 @@ Partial Class Config
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New Point(120, 12)
+        Me.TextBox1.Location = New Point(126, 12)
         Me.TextBox1.Size = New Size(228, 20)
         '
         'Label2
@@ -30,7 +30,7 @@ Partial Class Config
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New Point(120, 38)
+        Me.TextBox2.Location = New Point(126, 38)
         Me.TextBox2.Size = New Size(228, 20)
         '
         'Button1
@@ -41,7 +41,7 @@ Partial Class Config
         '
         'Config
         '
-        Me.ClientSize = New Size(360, 103)
+        Me.ClientSize = New Size(366, 103)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label2)

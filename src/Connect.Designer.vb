@@ -90,14 +90,14 @@ Partial Class Connect
         '
         'CheckBox1
         '
-        Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Location = New Point(15, 170)
+        Me.CheckBox1.Size = New Size(100, 20)
         Me.CheckBox1.Text = "SQL 2005"
         '
         'CheckBox2
         '
-        Me.CheckBox2.AutoSize = True
         Me.CheckBox2.Location = New Point(124, 170)
+        Me.CheckBox2.Size = New Size(120, 20)
         Me.CheckBox2.Text = "MD5 Passwords"
         '
         'Button1

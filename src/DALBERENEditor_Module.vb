@@ -604,7 +604,7 @@ Module DALBERENEditor_Module
                 conn.Open()
                 Dim n As Integer = 0
                 Do
-                    If Convert.ToInt32(Skills(n)) <> 255 Then
+                    If Convert.ToInt32(Skills(n), 16) <> 255 Then
                         Dim tr As New OleDbCommand("select Name from Skills where ID  = '" & Skills(n).ToString & "'", conn)
                         SkillsName(n) = tr.ExecuteScalar().ToString()
                     Else

@@ -26,15 +26,15 @@ Partial Class Find
         '
         'RadioButton1
         '
-        Me.RadioButton1.AutoSize = True
         Me.RadioButton1.Location = New Point(12, 38)
+        Me.RadioButton1.Size = New Size(85, 20)
         Me.RadioButton1.Checked = True
         Me.RadioButton1.Text = "Character"
         '
         'RadioButton2
         '
-        Me.RadioButton2.AutoSize = True
         Me.RadioButton2.Location = New Point(100, 38)
+        Me.RadioButton2.Size = New Size(85, 20)
         Me.RadioButton2.Text = "Account"
         '
         'ListView1

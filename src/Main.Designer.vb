@@ -30,25 +30,25 @@ Partial Class Main
         'ComboBox1
         '
         Me.ComboBox1.Location = New Point(80, 12)
-        Me.ComboBox1.Size = New Size(150, 21)
+        Me.ComboBox1.Size = New Size(226, 21)
         Me.ComboBox1.DropDownStyle = ComboBoxStyle.DropDownList
         '
         'Button1
         '
-        Me.Button1.Location = New Point(240, 10)
-        Me.Button1.Size = New Size(132, 23)
+        Me.Button1.Location = New Point(316, 10)
+        Me.Button1.Size = New Size(120, 23)
         Me.Button1.Text = "New Account"
         '
         'Button2
         '
         Me.Button2.Location = New Point(80, 39)
-        Me.Button2.Size = New Size(72, 23)
+        Me.Button2.Size = New Size(110, 23)
         Me.Button2.Text = "Edit Account"
         '
         'Button3
         '
-        Me.Button3.Location = New Point(158, 39)
-        Me.Button3.Size = New Size(72, 23)
+        Me.Button3.Location = New Point(196, 39)
+        Me.Button3.Size = New Size(110, 23)
         Me.Button3.Text = "Delete Account"
         '
         'Label2
@@ -60,25 +60,25 @@ Partial Class Main
         'ComboBox2
         '
         Me.ComboBox2.Location = New Point(80, 70)
-        Me.ComboBox2.Size = New Size(150, 21)
+        Me.ComboBox2.Size = New Size(226, 21)
         Me.ComboBox2.DropDownStyle = ComboBoxStyle.DropDownList
         '
         'Button7
         '
-        Me.Button7.Location = New Point(240, 68)
-        Me.Button7.Size = New Size(132, 23)
+        Me.Button7.Location = New Point(316, 68)
+        Me.Button7.Size = New Size(120, 23)
         Me.Button7.Text = "Skills"
         '
         'Button4
         '
         Me.Button4.Location = New Point(80, 97)
-        Me.Button4.Size = New Size(72, 23)
+        Me.Button4.Size = New Size(110, 23)
         Me.Button4.Text = "Edit Character"
         '
         'Button5
         '
-        Me.Button5.Location = New Point(158, 97)
-        Me.Button5.Size = New Size(72, 23)
+        Me.Button5.Location = New Point(196, 97)
+        Me.Button5.Size = New Size(110, 23)
         Me.Button5.Text = "Delete Character"
         '
         'Label3
@@ -90,30 +90,30 @@ Partial Class Main
         'TextBox1
         '
         Me.TextBox1.Location = New Point(80, 132)
-        Me.TextBox1.Size = New Size(72, 20)
+        Me.TextBox1.Size = New Size(110, 20)
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New Point(158, 131)
-        Me.ComboBox3.Size = New Size(72, 21)
+        Me.ComboBox3.Location = New Point(196, 131)
+        Me.ComboBox3.Size = New Size(110, 21)
         Me.ComboBox3.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBox3.Items.AddRange(New Object() {"Dark Wizard", "Dark Knight", "Fairy Elf", "Magic Gladiator", "Dark Lord", "Summoner"})
         '
         'Button6
         '
-        Me.Button6.Location = New Point(240, 130)
-        Me.Button6.Size = New Size(132, 23)
+        Me.Button6.Location = New Point(316, 130)
+        Me.Button6.Size = New Size(120, 23)
         Me.Button6.Text = "Add Character"
         '
         'Button8
         '
-        Me.Button8.Location = New Point(240, 39)
-        Me.Button8.Size = New Size(132, 23)
+        Me.Button8.Location = New Point(316, 39)
+        Me.Button8.Size = New Size(120, 23)
         Me.Button8.Text = "Find"
         '
         'Main
         '
-        Me.ClientSize = New Size(384, 174)
+        Me.ClientSize = New Size(448, 166)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.ComboBox1)
         Me.Controls.Add(Me.Button1)

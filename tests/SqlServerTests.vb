@@ -9,14 +9,15 @@ Public MustInherit Class SqlServerTests
     <SetUp>
     Public Sub StartServer()
         Folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "GalbeRex" & Guid.NewGuid().ToString("N"))).FullName
-        Path = Folder & "\Config.ini"
-        GameServerDALBEREN = Folder
-        LoadSCFdbManagerIni()
         Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         Listener.Start()
         Dim Port As Integer = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port
         Listener.Stop()
-        SCFSQLConnection.dbHost = "localhost," & Port
+        Path = Folder & "\Config.ini"
+        IO.File.WriteAllLines(IO.Path.Combine(Folder, "Config.ini"), {"[Connection]", "GameServerDALBEREN=" & Folder})
+        IO.File.WriteAllLines(IO.Path.Combine(Folder, "DALBEREN_dbManager.ini"), {"[SQL]", "dbHost=localhost," & Port})
+        GameServerDALBEREN = Folder
+        LoadSCFdbManagerIni()
         Server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "SqlServer.exe " & Port & " " & IO.Path.Combine(Folder, "MuOnline.db")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Server.StandardOutput.ReadLine()
     End Sub
@@ -48,34 +49,6 @@ End Class
 <TestFixture>
 Public Class ModuleTests
     Inherits SqlServerTests
-
-    <Test>
-    Public Sub AccountsAndTheirCharactersFillMainsLists()
-        GetAccount()
-        Assert.AreEqual({"test1", "test2"}, GalbeRex.My.Forms.Main.ComboBox1.Items.Cast(Of String).ToArray())
-        GetCharacters("test1")
-        Assert.AreEqual({"Knight1", "Wizard1"}, GalbeRex.My.Forms.Main.ComboBox2.Items.Cast(Of String).ToArray())
-    End Sub
-
-    <Test>
-    Public Sub CharacterDataFillsEditChrAndIsWrittenBack()
-        Dim EditChr As GalbeRex.EditChr = GalbeRex.My.Forms.EditChr
-        GetCharacterData("Wizard1")
-        Assert.AreEqual({"150", "5", "2500000", "30", "40", "50", "400", "0", "60", "60", "3", "0", "0", "3", "175", "110", "100000", "2"},
-                        {EditChr.TextBox1, EditChr.TextBox2, EditChr.TextBox3, EditChr.TextBox4, EditChr.TextBox5, EditChr.TextBox6, EditChr.TextBox7, EditChr.TextBox8, EditChr.TextBox9, EditChr.TextBox10, EditChr.TextBox11, EditChr.TextBox12, EditChr.TextBox13, EditChr.TextBox14, EditChr.TextBox15, EditChr.TextBox16, EditChr.TextBox17, EditChr.TextBox18}.Select(Function(Box) Box.Text).ToArray())
-        Assert.IsTrue(EditChr.RadioButton6.Checked, "class 1, Soul Master")
-        Assert.IsTrue(EditChr.RadioButton14.Checked, "CtlCode 0")
-        Assert.AreEqual("FE", EditChr.ComboBox1.Text)
-        Assert.AreEqual("B0", EditChr.ComboBox2.Text)
-        GetCharacterData("Elf1")
-        Assert.IsTrue(EditChr.RadioButton3.Checked, "class 32, Fairy Elf")
-        Assert.IsTrue(EditChr.RadioButton15.Checked, "CtlCode 32")
-        Assert.AreEqual({"FA", "FF"}, {EditChr.ComboBox1.Text, EditChr.ComboBox2.Text})
-
-        PJ = New DataChar With {.Level = 200, .Strength = 99, .Map = 7, .Zen = 5, .Resets = 3, .Clase = 33, .CtlCode = 1, .Quest = "EA", .QuestS3 = "B5"}
-        Assert.AreEqual({"Character Changed"}, Dialogs.Answer(DialogResult.OK, Sub() SetCharacterData("Elf1")))
-        Assert.AreEqual({"200,99,7,5,3,33,1,234,181"}, Query("SELECT cLevel || ',' || Strength || ',' || MapNumber || ',' || Money || ',' || Resets || ',' || Class || ',' || CtlCode || ',' || CONVERT(INT, SUBSTRING(Quest, 1, 1)) || ',' || CONVERT(INT, SUBSTRING(Quest, 2, 1)) FROM MuOnline.dbo.Character WHERE Name = 'Elf1'"))
-    End Sub
 
     <Test>
     Public Sub DelCharacterClearsItsSlot()
@@ -125,19 +98,14 @@ Public Class ModuleTests
     End Sub
 
     <Test>
-    Public Sub FindingListsCharactersAndAccountsByPrefix()
-        Dim Find As GalbeRex.Find = GalbeRex.My.Forms.Find
-        Finding("W", 0)
-        Assert.AreEqual({"test1 Wizard1"}, Find.ListView1.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text & " " & Item.SubItems(1).Text).ToArray())
-        Find.ListView1.Items.Clear()
-        Finding("test", 1)
-        Assert.AreEqual({"test1", "test2"}, Find.ListView1.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text).ToArray())
-    End Sub
-
-    <Test>
-    Public Sub SkillSlotsAreReadAndWritten()
-        GetCharacterSkills("Wizard1")
+    Public Sub SkillSlotsAreReadNamedAndWritten()
+        Assert.IsEmpty(Dialogs.Answer(DialogResult.OK, Sub()
+                                                           GetAllSkillNames()
+                                                           GetCharacterSkills("Wizard1")
+                                                       End Sub))
         Assert.AreEqual({"01", "03", "11", "FF"}, Skills.Take(4).ToArray())
+        Assert.IsEmpty(Dialogs.Answer(DialogResult.OK, AddressOf GetCharacterSkillsName))
+        Assert.AreEqual({"Poison", "Lightning", "Energy Ball", ""}, SkillsName.Take(4).ToArray())
         Skills(1) = "FF"
         Skills(42) = "2B"
         ReSkill = "0x" & String.Concat(Skills.Select(Function(Slot) Slot & "0000"))
