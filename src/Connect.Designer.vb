@@ -29,7 +29,7 @@ Partial Class Connect
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New Point(124, 12)
+        Me.TextBox1.Location = New Point(134, 12)
         Me.TextBox1.Size = New Size(126, 20)
         '
         'Label2
@@ -40,7 +40,7 @@ Partial Class Connect
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New Point(124, 38)
+        Me.TextBox2.Location = New Point(134, 38)
         Me.TextBox2.Size = New Size(126, 20)
         '
         'Label3
@@ -51,7 +51,7 @@ Partial Class Connect
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New Point(124, 64)
+        Me.TextBox3.Location = New Point(134, 64)
         Me.TextBox3.Size = New Size(126, 20)
         Me.TextBox3.UseSystemPasswordChar = True
         '
@@ -63,7 +63,7 @@ Partial Class Connect
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New Point(124, 90)
+        Me.TextBox4.Location = New Point(134, 90)
         Me.TextBox4.Size = New Size(126, 20)
         '
         'Label5
@@ -74,7 +74,7 @@ Partial Class Connect
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New Point(124, 116)
+        Me.TextBox5.Location = New Point(134, 116)
         Me.TextBox5.Size = New Size(126, 20)
         '
         'Label6
@@ -85,7 +85,7 @@ Partial Class Connect
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New Point(124, 142)
+        Me.TextBox6.Location = New Point(134, 142)
         Me.TextBox6.Size = New Size(126, 20)
         '
         'CheckBox1
@@ -102,13 +102,13 @@ Partial Class Connect
         '
         'Button1
         '
-        Me.Button1.Location = New Point(93, 200)
+        Me.Button1.Location = New Point(98, 200)
         Me.Button1.Size = New Size(75, 23)
         Me.Button1.Text = "&Apply"
         '
         'Connect
         '
-        Me.ClientSize = New Size(262, 235)
+        Me.ClientSize = New Size(272, 235)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label2)

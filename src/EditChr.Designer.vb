@@ -289,103 +289,103 @@ Partial Class EditChr
         Me.GroupBox1.Controls.Add(Me.RadioButton20)
         Me.GroupBox1.Controls.Add(Me.RadioButton21)
         Me.GroupBox1.Location = New Point(350, 8)
-        Me.GroupBox1.Size = New Size(400, 170)
+        Me.GroupBox1.Size = New Size(420, 170)
         Me.GroupBox1.Text = "Class"
         '
         'RadioButton1
         '
         Me.RadioButton1.Location = New Point(10, 20)
-        Me.RadioButton1.Size = New Size(126, 20)
+        Me.RadioButton1.Size = New Size(132, 20)
         Me.RadioButton1.Text = "Dark Wizard"
         '
         'RadioButton6
         '
-        Me.RadioButton6.Location = New Point(138, 20)
-        Me.RadioButton6.Size = New Size(126, 20)
+        Me.RadioButton6.Location = New Point(144, 20)
+        Me.RadioButton6.Size = New Size(132, 20)
         Me.RadioButton6.Text = "Soul Master"
         '
         'RadioButton9
         '
-        Me.RadioButton9.Location = New Point(266, 20)
-        Me.RadioButton9.Size = New Size(126, 20)
+        Me.RadioButton9.Location = New Point(278, 20)
+        Me.RadioButton9.Size = New Size(132, 20)
         Me.RadioButton9.Text = "Grand Master"
         '
         'RadioButton2
         '
         Me.RadioButton2.Location = New Point(10, 44)
-        Me.RadioButton2.Size = New Size(126, 20)
+        Me.RadioButton2.Size = New Size(132, 20)
         Me.RadioButton2.Text = "Dark Knight"
         '
         'RadioButton7
         '
-        Me.RadioButton7.Location = New Point(138, 44)
-        Me.RadioButton7.Size = New Size(126, 20)
+        Me.RadioButton7.Location = New Point(144, 44)
+        Me.RadioButton7.Size = New Size(132, 20)
         Me.RadioButton7.Text = "Blade Knight"
         '
         'RadioButton10
         '
-        Me.RadioButton10.Location = New Point(266, 44)
-        Me.RadioButton10.Size = New Size(126, 20)
+        Me.RadioButton10.Location = New Point(278, 44)
+        Me.RadioButton10.Size = New Size(132, 20)
         Me.RadioButton10.Text = "Blade Master"
         '
         'RadioButton3
         '
         Me.RadioButton3.Location = New Point(10, 68)
-        Me.RadioButton3.Size = New Size(126, 20)
+        Me.RadioButton3.Size = New Size(132, 20)
         Me.RadioButton3.Text = "Fairy Elf"
         '
         'RadioButton8
         '
-        Me.RadioButton8.Location = New Point(138, 68)
-        Me.RadioButton8.Size = New Size(126, 20)
+        Me.RadioButton8.Location = New Point(144, 68)
+        Me.RadioButton8.Size = New Size(132, 20)
         Me.RadioButton8.Text = "Muse Elf"
         '
         'RadioButton11
         '
-        Me.RadioButton11.Location = New Point(266, 68)
-        Me.RadioButton11.Size = New Size(126, 20)
+        Me.RadioButton11.Location = New Point(278, 68)
+        Me.RadioButton11.Size = New Size(132, 20)
         Me.RadioButton11.Text = "High Elf"
         '
         'RadioButton4
         '
         Me.RadioButton4.Location = New Point(10, 92)
-        Me.RadioButton4.Size = New Size(126, 20)
+        Me.RadioButton4.Size = New Size(132, 20)
         Me.RadioButton4.Text = "Magic Gladiator"
         '
         'RadioButton12
         '
-        Me.RadioButton12.Location = New Point(138, 92)
-        Me.RadioButton12.Size = New Size(126, 20)
+        Me.RadioButton12.Location = New Point(144, 92)
+        Me.RadioButton12.Size = New Size(132, 20)
         Me.RadioButton12.Text = "Duel Master"
         '
         'RadioButton5
         '
         Me.RadioButton5.Location = New Point(10, 116)
-        Me.RadioButton5.Size = New Size(126, 20)
+        Me.RadioButton5.Size = New Size(132, 20)
         Me.RadioButton5.Text = "Dark Lord"
         '
         'RadioButton13
         '
-        Me.RadioButton13.Location = New Point(138, 116)
-        Me.RadioButton13.Size = New Size(126, 20)
+        Me.RadioButton13.Location = New Point(144, 116)
+        Me.RadioButton13.Size = New Size(132, 20)
         Me.RadioButton13.Text = "Lord Emperor"
         '
         'RadioButton19
         '
         Me.RadioButton19.Location = New Point(10, 140)
-        Me.RadioButton19.Size = New Size(126, 20)
+        Me.RadioButton19.Size = New Size(132, 20)
         Me.RadioButton19.Text = "Summoner"
         '
         'RadioButton20
         '
-        Me.RadioButton20.Location = New Point(138, 140)
-        Me.RadioButton20.Size = New Size(126, 20)
+        Me.RadioButton20.Location = New Point(144, 140)
+        Me.RadioButton20.Size = New Size(132, 20)
         Me.RadioButton20.Text = "Bloody Summoner"
         '
         'RadioButton21
         '
-        Me.RadioButton21.Location = New Point(266, 140)
-        Me.RadioButton21.Size = New Size(126, 20)
+        Me.RadioButton21.Location = New Point(278, 140)
+        Me.RadioButton21.Size = New Size(132, 20)
         Me.RadioButton21.Text = "Dimension Master"
         '
         'GroupBox2
@@ -396,7 +396,7 @@ Partial Class EditChr
         Me.GroupBox2.Controls.Add(Me.RadioButton18)
         Me.GroupBox2.Controls.Add(Me.RadioButton15)
         Me.GroupBox2.Location = New Point(350, 184)
-        Me.GroupBox2.Size = New Size(400, 50)
+        Me.GroupBox2.Size = New Size(420, 50)
         Me.GroupBox2.Text = "CtlCode"
         '
         'RadioButton14
@@ -457,13 +457,13 @@ Partial Class EditChr
         '
         'Button1
         '
-        Me.Button1.Location = New Point(675, 270)
+        Me.Button1.Location = New Point(695, 270)
         Me.Button1.Size = New Size(75, 23)
         Me.Button1.Text = "&Save"
         '
         'EditChr
         '
-        Me.ClientSize = New Size(762, 302)
+        Me.ClientSize = New Size(782, 302)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label2)
