@@ -27,10 +27,6 @@ Public Class ParentTests
         IO.File.WriteAllLines(IO.Path.Combine(Folder, Name), Lines)
     End Sub
 
-    Private Function Read(ByVal Name As String) As String
-        Return IO.File.ReadAllText(IO.Path.Combine(Folder, Name))
-    End Function
-
     Private Function Open(ByVal Item As ToolStripMenuItem) As Form
         GalbeRex.My.Forms.Parent.Show()
         Item.PerformClick()
