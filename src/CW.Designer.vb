@@ -71,6 +71,7 @@ Partial Class CW
         'NumericUpDown4
         '
         Me.NumericUpDown4.Location = New Point(145, 105)
+        Me.NumericUpDown4.Maximum = New Decimal(New Integer() {511, 0, 0, 0})
         Me.NumericUpDown4.Name = "NumericUpDown4"
         Me.NumericUpDown4.Size = New Size(57, 20)
         Me.NumericUpDown4.TabIndex = 17
@@ -104,6 +105,7 @@ Partial Class CW
         'NumericUpDown2
         '
         Me.NumericUpDown2.Location = New Point(145, 49)
+        Me.NumericUpDown2.Maximum = New Decimal(New Integer() {511, 0, 0, 0})
         Me.NumericUpDown2.Name = "NumericUpDown2"
         Me.NumericUpDown2.Size = New Size(57, 20)
         Me.NumericUpDown2.TabIndex = 13

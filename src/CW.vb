@@ -1,7 +1,7 @@
 Public Class CW
 
     Private Sub CW_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' An out-of-range value (type above 15, index above 100) throws from Value; Resume Next
+        ' An out-of-range value (type above 15, index above 511) throws from Value; Resume Next
         ' skips that key, leaving it 0, and loads the rest. A missing key reads as "", which Val
         ' turns into 0.
         On Error Resume Next

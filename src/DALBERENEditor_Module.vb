@@ -255,7 +255,7 @@ Module DALBERENEditor_Module
                 End Select
 
                 If Face = 177 Then
-                    EditChr.ComboBox2.SelectedIndex = 1
+                    EditChr.ComboBox2.SelectedIndex = 2
                 End If
 
             Catch ex As Exception
@@ -467,8 +467,7 @@ Module DALBERENEditor_Module
             Try
                 conn.Open()
 
-                ' An empty password inserts no row at all, yet the success message below still
-                ' appears.
+                ' An empty password inserts no row at all, and no success message appears.
                 If Pass <> "" Then
                     If Convert.ToInt32(SCFSQLConnection.IsMD5) = 0 Then
                         Dim query As New SqlCommand("INSERT INTO " & SCFSQLConnection.dbMe & ".dbo.MEMB_INFO (memb___id,memb__pwd,memb_name,sno__numb,mail_addr,fpas_ques,fpas_answ,appl_days,modi_days,out__days,true_days,mail_chek,bloc_code,ctl1_code) VALUES (@AccountID,@Pass,@memb_name,'1',@mail_addr,@fpas_ques,@fpas_answ,'20080101','20080101','20080101','20080101','1','0','0')", conn)
@@ -498,7 +497,7 @@ Module DALBERENEditor_Module
                 End If
 
                 conn.Close()
-                MsgBox("Account Inserted", , "DALBEREN Mu Character Editor")
+                If Pass <> "" Then MsgBox("Account Inserted", , "DALBEREN Mu Character Editor")
             Catch ex As Exception
                 MsgBox("Error: " & ex.Message)
             End Try
@@ -534,7 +533,7 @@ Module DALBERENEditor_Module
                 If Tipo = 0 Then
                     querytemp = New SqlCommand("SELECT AccountID,Name FROM " & SCFSQLConnection.dbMu & ".dbo.Character WHERE Name Like @Parametro ORDER BY Name", conntemp)
                 Else
-                    querytemp = New SqlCommand("SELECT memb___id FROM " & SCFSQLConnection.dbMu & ".dbo.MEMB_INFO WHERE memb___id Like @Parametro ORDER BY memb___id", conntemp)
+                    querytemp = New SqlCommand("SELECT memb___id FROM " & SCFSQLConnection.dbMe & ".dbo.MEMB_INFO WHERE memb___id Like @Parametro ORDER BY memb___id", conntemp)
                 End If
                 ' The trailing "%" makes this a prefix search, so an empty Parametro lists every
                 ' row. Wildcards typed into Parametro ("%", "_", "[") still act as LIKE patterns.

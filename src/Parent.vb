@@ -174,7 +174,7 @@ Public Class Parent
     'Help
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Dim Msg As String
-        Msg = My.Application.Info.Title & vbCrLf & "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & My.Application.Info.Version.Build & "." & My.Application.Info.Version.MajorRevision & My.Application.Info.Version.MinorRevision & vbCrLf & vbCrLf _
+        Msg = My.Application.Info.Title & vbCrLf & "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision & vbCrLf & vbCrLf _
             & My.Application.Info.Copyright & vbCrLf & vbCrLf & "by [DALBEREN] Northwind Crew"
         MsgBox(Msg, MsgBoxStyle.OkOnly, "About")
     End Sub

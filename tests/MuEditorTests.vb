@@ -63,6 +63,12 @@ Public Class MuEditorTests
         Assert.IsTrue(EditChr.RadioButton9.Checked, "class 2, Grand Master")
         Assert.IsTrue(EditChr.RadioButton18.Checked, "CtlCode 17")
         Assert.AreEqual({"EA", "BA"}, {EditChr.ComboBox1.Text, EditChr.ComboBox2.Text})
+
+        EditChr.ComboBox2.Text = "B1"
+        Click(EditChr.Button1)
+        EditChr.Close()
+        Click(Main.Button4)
+        Assert.AreEqual("B1", GalbeRex.My.Forms.EditChr.ComboBox2.Text, "face 177")
     End Sub
 
     <Test>

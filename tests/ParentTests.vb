@@ -87,15 +87,15 @@ Public Class ParentTests
 
     <Test>
     Public Sub CryWolfLoadsItsKeysAndWritesThemOnApply()
-        IO.File.WriteAllLines(IO.Path.Combine(MuOnline, "DALBEREN_WzEvents.ini"), {"[cRYwOLF]", "scfcwrewarditem1type=12", "SCFCWRewardItem1Index=15", "SCFCWRewardItem2Type=99"})
+        IO.File.WriteAllLines(IO.Path.Combine(MuOnline, "DALBEREN_WzEvents.ini"), {"[cRYwOLF]", "scfcwrewarditem1type=12", "SCFCWRewardItem1Index=150", "SCFCWRewardItem2Type=99"})
         Dim CW As GalbeRex.CW = Open(GalbeRex.My.Forms.Parent.CryWolfToolStripMenuItem)
         Assert.AreEqual(12, CW.NumericUpDown1.Value)
-        Assert.AreEqual(15, CW.NumericUpDown2.Value)
+        Assert.AreEqual(150, CW.NumericUpDown2.Value)
         Assert.AreEqual(0, CW.NumericUpDown3.Value, "a value past the box's maximum is skipped")
         CW.NumericUpDown4.Value = 7
         Assert.AreEqual({"Save changes on CryWolf?"}, Dialogs.Answer(DialogResult.OK, Sub() CW.Button1.PerformClick()))
         Dim Ini As String() = IO.File.ReadAllLines(IO.Path.Combine(MuOnline, "DALBEREN_WzEvents.ini"))
-        Assert.AreEqual({"[cRYwOLF]", "SCFCWRewardItem1Type=12", "SCFCWRewardItem1Index=15", "SCFCWRewardItem2Type=0", "SCFCWRewardItem2Index=7"}, Ini)
+        Assert.AreEqual({"[cRYwOLF]", "SCFCWRewardItem1Type=12", "SCFCWRewardItem1Index=150", "SCFCWRewardItem2Type=0", "SCFCWRewardItem2Index=7"}, Ini)
     End Sub
 
     <Test>
