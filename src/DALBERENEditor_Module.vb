@@ -120,14 +120,14 @@ Module DALBERENEditor_Module
             Try
                 ' Column order is load-bearing. Items 0–15 fill TextBox1–16 in order, 16–19 go to
                 ' the four locals below, and 20–21 (Money and the reset column) fill TextBox17–18.
-                ' Both Quest aliases return a single byte as an INT in 0–255: byte 2 feeds Face
-                ' and byte 1 feeds Skin.
+                ' Both Quest aliases return a single byte as an INT in 0–255: byte 2 feeds
+                ' QuestS3 and byte 1 feeds Quest.
                 Dim query As New SqlCommand("SELECT cLevel,LevelUpPoint,Experience,Strength,Dexterity,Vitality,Energy,Leadership,Life,Mana,PkLevel,PkCount,PkTime,MapNumber,MapPosX,MapPosY,CtlCode,Quest=CONVERT(INT,SUBSTRING(Quest,2,1)),Class,Quest=CONVERT(INT,SUBSTRING(Quest,1,1)), Money, " & SCFSQLConnection.dbReset & " FROM " & SCFSQLConnection.dbMu & ".dbo.Character WHERE Name = @Name", conn)
                 query.Parameters.AddWithValue("@Name", If(Name, ""))
                 Dim reader As SqlDataReader
-                Dim Map As Integer
-                Dim Face As Integer
-                Dim Skin As Integer
+                Dim CtlCode As Integer
+                Dim QuestS3 As Integer
+                Dim Quest As Integer
                 Dim [Class] As Integer
                 conn.Open()
                 reader = query.ExecuteReader()
@@ -150,14 +150,13 @@ Module DALBERENEditor_Module
                         .TextBox15.Text = reader.Item(14).ToString
                         .TextBox16.Text = reader.Item(15).ToString
                     End With
-                    ' Map takes column 16, which is CtlCode, not MapNumber; the Select Case on Map
-                    ' below therefore picks a radio button from the CtlCode value. A NULL in any
-                    ' of columns 16–19 makes ToString return "", and Int("") throws, so the catch
-                    ' runs with the text boxes already filled.
-                    Map = Int(reader.Item(16).ToString)
-                    Face = Int(reader.Item(17).ToString)
+                    ' The Select Case on CtlCode below picks one of the CtlCode radio buttons. A
+                    ' NULL in any of columns 16–19 makes ToString return "", and Int("") throws,
+                    ' so the catch runs with the text boxes already filled.
+                    CtlCode = Int(reader.Item(16).ToString)
+                    QuestS3 = Int(reader.Item(17).ToString)
                     [Class] = Int(reader.Item(18).ToString)
-                    Skin = Int(reader.Item(19).ToString)
+                    Quest = Int(reader.Item(19).ToString)
                     EditChr.TextBox17.Text = reader.Item(20).ToString
                     EditChr.TextBox18.Text = reader.Item(21).ToString
                 End While
@@ -167,7 +166,7 @@ Module DALBERENEditor_Module
                 ' RadioButton14 and RadioButton1 get checked while both combo boxes keep their
                 ' previous selection. A value not listed in a Select Case likewise leaves that
                 ' control as it was.
-                Select Case Map
+                Select Case CtlCode
                     Case 0
                         EditChr.RadioButton14.Checked = True
                     Case 1
@@ -182,11 +181,11 @@ Module DALBERENEditor_Module
 
                 ' 186 lies outside the Select Case range below and is the only value that maps to
                 ' index 7.
-                If Face = 186 Then
+                If QuestS3 = 186 Then
                     EditChr.ComboBox2.SelectedIndex = 7
                 End If
 
-                Select Case Face
+                Select Case QuestS3
                     Case 176
                         EditChr.ComboBox2.SelectedIndex = 1
                     Case 177
@@ -240,7 +239,7 @@ Module DALBERENEditor_Module
                         EditChr.RadioButton21.Checked = True
                 End Select
 
-                Select Case Skin
+                Select Case Quest
                     Case 254
                         EditChr.ComboBox1.SelectedIndex = 1
                     Case 250
@@ -254,7 +253,7 @@ Module DALBERENEditor_Module
 
                 End Select
 
-                If Face = 177 Then
+                If QuestS3 = 177 Then
                     EditChr.ComboBox2.SelectedIndex = 2
                 End If
 
