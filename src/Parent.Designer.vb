@@ -68,7 +68,7 @@ Partial Class Parent
         Me.EventsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.WebZenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BloodCastleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ChaosCastleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CryWolfToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator
         Me.FireDragonToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -365,7 +365,7 @@ Partial Class Parent
         '
         'WebZenToolStripMenuItem
         '
-        Me.WebZenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BloodCastleToolStripMenuItem, Me.ToolStripMenuItem2, Me.CryWolfToolStripMenuItem, Me.ToolStripSeparator12, Me.FireDragonToolStripMenuItem, Me.RingEventToolStripMenuItem})
+        Me.WebZenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BloodCastleToolStripMenuItem, Me.ChaosCastleToolStripMenuItem, Me.CryWolfToolStripMenuItem, Me.ToolStripSeparator12, Me.FireDragonToolStripMenuItem, Me.RingEventToolStripMenuItem})
         Me.WebZenToolStripMenuItem.Name = "WebZenToolStripMenuItem"
         Me.WebZenToolStripMenuItem.Size = New System.Drawing.Size(155, 22)
         Me.WebZenToolStripMenuItem.Text = "&WebZen"
@@ -376,11 +376,11 @@ Partial Class Parent
         Me.BloodCastleToolStripMenuItem.Size = New System.Drawing.Size(148, 22)
         Me.BloodCastleToolStripMenuItem.Text = "&Blood Castle"
         '
-        'ToolStripMenuItem2
+        'ChaosCastleToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(148, 22)
-        Me.ToolStripMenuItem2.Text = "&Chaos Castle"
+        Me.ChaosCastleToolStripMenuItem.Name = "ChaosCastleToolStripMenuItem"
+        Me.ChaosCastleToolStripMenuItem.Size = New System.Drawing.Size(148, 22)
+        Me.ChaosCastleToolStripMenuItem.Text = "&Chaos Castle"
         '
         'CryWolfToolStripMenuItem
         '
@@ -704,7 +704,7 @@ Partial Class Parent
     Friend WithEvents BlueEventToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HappyHourToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BloodCastleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChaosCastleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CryWolfToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents FireDragonToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -126,8 +126,7 @@ Public Class Parent
     Private Sub BloodCastleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BloodCastleToolStripMenuItem.Click
         ChildShow(Me, BC, False)
     End Sub
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
-        ' ToolStripMenuItem2 is the "Chaos Castle" menu item.
+    Private Sub ChaosCastleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChaosCastleToolStripMenuItem.Click
         ChildShow(Me, CC, False)
     End Sub
     Private Sub CryWolfToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CryWolfToolStripMenuItem.Click
