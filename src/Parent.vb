@@ -193,21 +193,20 @@ Public Class Parent
         ' Any failing read below is skipped and the next line still runs, so a missing or
         ' unreadable INI never stops the form from loading.
         On Error Resume Next
-        ' If the IsFirstRun read fails, Temp keeps these two spaces, which never equal "1", so
-        ' setup does not open.
-        Dim Temp As New String(Chr(32), 2)
-        Dim Ret(2) As Integer
+        ' If the IsFirstRun read fails, IsFirstRun stays empty, which never equals "1", so setup
+        ' does not open.
+        Dim IsFirstRun As String = ""
         ' A missing key yields an empty string. Both paths are set here, before any child form can
         ' be opened from the menu.
         MuOnlineDALBEREN = ReadIni("Connection", "MuOnlineDALBEREN", "", Path)
         GameServerDALBEREN = ReadIni("Connection", "GameServerDALBEREN", "", Path)
 
         ' Only the exact text "1" counts as a first run. A missing key falls back to "0".
-        Temp = ReadIni("Misc", "IsFirstRun", "0", Path)
+        IsFirstRun = ReadIni("Misc", "IsFirstRun", "0", Path)
         LoadSCFdbManagerIni()
         ' Setup opens only after the paths and LoadSCFdbManagerIni have run, so it sees the values
         ' just loaded.
-        If Temp = "1" Then ChildShow(Me, Config, False)
+        If IsFirstRun = "1" Then ChildShow(Me, Config, False)
     End Sub
 
     Private Sub MuEditorToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MuEditorToolStripMenuItem1.Click
