@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports System.Globalization
-Imports System.IO
 Module DALBERENEditor_Module
     ''' <summary>
     ''' Values written back by SetCharacterData; Quest and QuestS3 hold hex text that is joined
@@ -56,18 +55,18 @@ Module DALBERENEditor_Module
     Public MagicsCount As Integer
 
     ''' <summary>
-    ''' Conexiones becomes the connection's default database, which decides where unqualified names
-    ''' such as Encript and character resolve.
+    ''' Database becomes the connection's default database, which decides where unqualified
+    ''' names such as Encript and character resolve.
     ''' </summary>
-    Public Function MakeConnection(ByVal Conexiones As String) As String
+    Public Function MakeConnection(ByVal Database As String) As String
         ' IsSQL2005 is compared as text, so only the exact string "1" selects the second form.
         If SCFSQLConnection.IsSQL2005 <> "1" Then
-            MakeConnection = "data source = " & SCFSQLConnection.dbHost & "; initial catalog = " & Conexiones & "; user id = " & SCFSQLConnection.dbUser & " ; password = " & SCFSQLConnection.dbPassword
+            MakeConnection = "data source = " & SCFSQLConnection.dbHost & "; initial catalog = " & Database & "; user id = " & SCFSQLConnection.dbUser & " ; password = " & SCFSQLConnection.dbPassword
         Else
             ' Integrated Security=True makes SqlClient use Windows authentication and ignore the
             ' user id and password given here. DBMSSOCN selects TCP/IP, and pooling=false opens a
             ' new physical connection on every Open.
-            MakeConnection = "Network Library=DBMSSOCN ; Server = " & SCFSQLConnection.dbHost & "; Database = " & Conexiones & "; user id = " & SCFSQLConnection.dbUser & " ; password = " & SCFSQLConnection.dbPassword & " ; Integrated Security=True; pooling=false"
+            MakeConnection = "Network Library=DBMSSOCN ; Server = " & SCFSQLConnection.dbHost & "; Database = " & Database & "; user id = " & SCFSQLConnection.dbUser & " ; password = " & SCFSQLConnection.dbPassword & " ; Integrated Security=True; pooling=false"
         End If
     End Function
 
@@ -564,15 +563,15 @@ Module DALBERENEditor_Module
             Try
                 Dim query As SqlCommand
                 conn.Open()
-                Dim cu As Integer = 1
+                Dim Offset As Integer = 1
                 Dim n As Integer = 0
                 Do
-                    ' One query per slot reads a single byte at offsets 1, 4, 7 … 127 (cu = 1 +
-                    ' 3n), stepping over the two bytes between slots. With no matching row,
+                    ' One query per slot reads a single byte at offsets 1, 4, 7 … 127 (Offset =
+                    ' 1 + 3n), stepping over the two bytes between slots. With no matching row,
                     ' ExecuteScalar returns Nothing and the ToString call throws into the catch.
-                    query = New SqlCommand("select magiclist=CONVERT(int,SUBSTRING(magiclist," & cu & ",1)) from character where name  = @Name", conn)
+                    query = New SqlCommand("select magiclist=CONVERT(int,SUBSTRING(magiclist," & Offset & ",1)) from character where name  = @Name", conn)
                     query.Parameters.AddWithValue("@Name", If(Name, ""))
-                    Dim skillvalor As Long = Long.Parse(query.ExecuteScalar().ToString(), System.Globalization.NumberStyles.Integer)
+                    Dim skillvalor As Long = Long.Parse(query.ExecuteScalar().ToString(), NumberStyles.Integer)
                     ' Every slot is stored as exactly two uppercase hex digits, e.g. 5 → "05", 255
                     ' → "FF". The lookups below compare against these strings.
                     If skillvalor.ToString("X").Length = 1 Then
@@ -580,7 +579,7 @@ Module DALBERENEditor_Module
                     Else
                         Skills(n) = skillvalor.ToString("X")
                     End If
-                    cu = cu + 3
+                    Offset = Offset + 3
                     n = n + 1
 
                 Loop Until n = 43
@@ -598,18 +597,16 @@ Module DALBERENEditor_Module
         Dim connectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data source=.\DALBERENEditor.mdb"
         Using conn As New OleDbConnection(connectionString)
             Try
-                Dim cu As Integer = 1
                 conn.Open()
                 Dim n As Integer = 0
                 Do
                     If Convert.ToInt32(Skills(n), 16) <> 255 Then
-                        Dim tr As New OleDbCommand("select Name from Skills where ID  = '" & Skills(n).ToString & "'", conn)
-                        SkillsName(n) = tr.ExecuteScalar().ToString()
+                        Dim query As New OleDbCommand("select Name from Skills where ID  = '" & Skills(n) & "'", conn)
+                        SkillsName(n) = query.ExecuteScalar().ToString()
                     Else
                         SkillsName(n) = ""
                     End If
 
-                    cu = cu + 3
                     n = n + 1
                 Loop Until n = 43
                 conn.Close()
